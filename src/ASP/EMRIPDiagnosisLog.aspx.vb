@@ -12,6 +12,7 @@ Namespace ASP
     ''' </summary>
     Public Class emr_emripdiagnosislog_aspx
         Inherits Global.EMR_EMRIPDiagnosisLog
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' These are Shared, so they are filled once per application domain and reused by every
