@@ -15,6 +15,12 @@ Public Class PageTests
         Assert.Equal("", page.Text("txtPatNo"))
         Assert.Contains("<th style=""width: 10%"">ICD Code</th>", page.Html)
         Assert.Empty(page.Rows())
+        ' jQuery, jQuery Migrate, jQuery UI and its theme, which the date pickers need.
+        Dim assets As MatchCollection = Regex.Matches(page.Html, "(?:src|href)=""\.\./(Scripts/[^""]+)""")
+        Assert.Equal(4, assets.Count)
+        For Each asset As Match In assets
+            Assert.Equal(HttpStatusCode.OK, New HttpClient().GetAsync("http://127.0.0.1:8080/" & asset.Groups(1).Value).Result.StatusCode)
+        Next
     End Sub
 
     <Fact>

@@ -20,7 +20,7 @@ Namespace Cylaza.Sysatro.CAS.Domain
             Dim parameters As New List(Of NpgsqlParameter) From {
                 New NpgsqlParameter("fromDate", fromDate),
                 New NpgsqlParameter("toDate", toDate.AddDays(1)),
-                New NpgsqlParameter("patientName", If(patientName, "").Replace("''", "'"))}
+                New NpgsqlParameter("patientName", patientName.Replace("''", "'"))}
             If Not String.IsNullOrEmpty(patientNo) Then
                 sql &= " AND d.pt_no = @patientNo"
                 parameters.Add(New NpgsqlParameter("patientNo", patientNo))
