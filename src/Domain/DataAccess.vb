@@ -1,6 +1,3 @@
-Imports System.Configuration
-Imports Npgsql
-
 Namespace Cylaza.Sysatro.CAS.Domain
     ''' <summary>
     ''' Runs a query against the database that the EMR connection string of web.config names.

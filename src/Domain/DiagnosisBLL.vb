@@ -1,5 +1,3 @@
-Imports Npgsql
-
 Namespace Cylaza.Sysatro.CAS.Domain
     ''' <summary>
     ''' Diagnosis look-ups.

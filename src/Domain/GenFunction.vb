@@ -1,8 +1,3 @@
-Imports System.Configuration
-Imports System.Globalization
-Imports System.IO
-Imports System.Web.Hosting
-
 Namespace Cylaza.Sysatro.CAS.Domain
     ''' <summary>
     ''' General helpers shared by the pages: date parsing and the error log.
