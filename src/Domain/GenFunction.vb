@@ -18,10 +18,8 @@ Namespace Cylaza.Sysatro.CAS.Domain
         Public Sub AddToLogFile(ByVal message As String, ByVal ex As Exception, ByVal extra1 As String, ByVal extra2 As String)
             Dim folder As String = HostingEnvironment.MapPath(ConfigurationManager.AppSettings("LogFolder"))
             Directory.CreateDirectory(folder)
-            Dim entry As String = Date.Now.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & " " & message & Environment.NewLine
-            If ex IsNot Nothing Then
-                entry &= ex.GetType().FullName & ": " & ex.Message & Environment.NewLine & ex.StackTrace & Environment.NewLine
-            End If
+            Dim entry As String = Date.Now.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & " " & message & Environment.NewLine &
+                ex.GetType().FullName & ": " & ex.Message & Environment.NewLine & ex.StackTrace & Environment.NewLine
             File.AppendAllText(Path.Combine(folder, "Log_" & Date.Today.ToString("yyyyMMdd", CultureInfo.InvariantCulture) & ".txt"), entry & Environment.NewLine)
         End Sub
     End Class
