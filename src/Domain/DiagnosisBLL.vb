@@ -19,18 +19,15 @@ Namespace Cylaza.Sysatro.CAS.Domain
                 New NpgsqlParameter("fromDate", fromDate),
                 New NpgsqlParameter("toDate", toDate.AddDays(1)),
                 New NpgsqlParameter("patientName", patientName.Replace("''", "'"))}
-            If Not String.IsNullOrEmpty(patientNo) Then
-                sql &= " AND d.pt_no = @patientNo"
-                parameters.Add(New NpgsqlParameter("patientNo", patientNo))
-            End If
-            If Not String.IsNullOrEmpty(ipNo) Then
-                sql &= " AND d.ip_no = @ipNo"
-                parameters.Add(New NpgsqlParameter("ipNo", ipNo))
-            End If
-            If Not String.IsNullOrEmpty(doCode) Then
-                sql &= " AND d.do_code = @doCode"
-                parameters.Add(New NpgsqlParameter("doCode", doCode))
-            End If
+            Dim narrow = Sub(column As String, value As String)
+                             If Not String.IsNullOrEmpty(value) Then
+                                 sql &= " AND d." & column & " = @" & column
+                                 parameters.Add(New NpgsqlParameter(column, value))
+                             End If
+                         End Sub
+            narrow("pt_no", patientNo)
+            narrow("ip_no", ipNo)
+            narrow("do_code", doCode)
             Return GetDataTable(sql & " ORDER BY d.entry_date DESC", parameters.ToArray())
         End Function
     End Class
