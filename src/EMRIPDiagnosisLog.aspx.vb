@@ -20,16 +20,20 @@ Partial Class EMR_EMRIPDiagnosisLog
         Dim dat As New DataTable
         Try
 
-            ' Reads the patient number from the search box, not the query string. If no row comes
-            ' back, Rows(0) throws, the exception is only logged, and the labels keep their
-            ' current text.
-            dat = objPatientBLL.GetPatientById(txtPatientID.Value, "", "", "", "")
+            ' Reads the patient number from the query string on first load and from the search box
+            ' after it. If no row comes back, Rows(0) throws, the exception is logged, and the
+            ' labels are emptied.
+            dat = objPatientBLL.GetPatientById(If(IsPostBack, txtPatientID.Value, PatCode), "", "", "", "")
             txtPatNo.Text = dat.Rows(0)("PT_NO")
             txtPatName.InnerText = dat.Rows(0)("PTC_PTNAME")
             txtSex.InnerText = dat.Rows(0)("Gender")
             txtAge.InnerText = dat.Rows(0)("PTN_YEARAGE")
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            txtPatNo.Text = ""
+            txtPatName.InnerText = ""
+            txtSex.InnerText = ""
+            txtAge.InnerText = ""
         End Try
     End Sub
     Private Sub GetIPDiagnosisLog()
@@ -48,8 +52,8 @@ Partial Class EMR_EMRIPDiagnosisLog
             ' is passed to the list query.
             If txtDateFrom.Value <> "" Then
                 If _genFun.ConvertToDate(txtDateFrom.Value.Trim(), FromDate, "dd/MM/yyyy") = False Then
-                    ' Thrown into the Catch below, so a bad date only logs, and the repeater keeps
-                    ' its last binding.
+                    ' Thrown into the Catch below, which logs it, empties the repeater and shows
+                    ' the message.
                     Throw New Exception("Invalid From Date")
                 End If
             End If
@@ -72,6 +76,11 @@ Partial Class EMR_EMRIPDiagnosisLog
             RptrIPDiagLog.DataBind()
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            RptrIPDiagLog.DataSource = New DataTable
+            RptrIPDiagLog.DataBind()
+            ' Kept out of the view state, so the message shows with this answer only.
+            DivIPDiagLogMsg.EnableViewState = False
+            DivIPDiagLogMsg.InnerText = ex.Message
         End Try
     End Sub
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -41,6 +41,11 @@ Public Class PageTests
         Assert.Equal(2, rows.Count)
         Assert.Equal({"1", "0000070001", "Ida Searchby", "T01", "Test diagnosis", "Secondary", "Final", "20/01/2025 08:00:00 AM", "Test User"}, rows(0))
         Assert.Equal({"2", "0000070001", "Ida Searchby", "T01", "Test diagnosis", "Principal", "Provisional", "10/01/2025 02:05:09 PM", "Test User"}, rows(1))
+
+        ' A number with no patient leaves no trace of the one before.
+        page.Press("btnSearch", "70099", "", "01/01/2025", "31/01/2025")
+        Assert.Equal({"", "", "", ""}, {page.Text("txtPatNo"), page.Text("txtPatName"), page.Text("txtSex"), page.Text("txtAge")})
+        Assert.Empty(page.Rows())
     End Sub
 
     <Fact>
@@ -63,7 +68,7 @@ Public Class PageTests
     End Sub
 
     <Fact>
-    Public Sub WrongDateKeepsTheListAndIsLogged()
+    Public Sub WrongDateEmptiesTheListAndSaysSo()
         AddPatient("0000070006", "Wanda Wrongdate")
         AddDiagnosis("0000070006", "IP70006", "D1", #4/10/2025#)
         Dim log As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "src", "App_Data", "Logs", "Log_" & Date.Today.ToString("yyyyMMdd", Invariant) & ".txt")
@@ -74,8 +79,12 @@ Public Class PageTests
 
         page.Press("btnSearch", "70006", "", "2025-04-01", "30/04/2025")
 
-        Assert.Equal("0000070006", Assert.Single(page.Rows())(1))
+        Assert.Empty(page.Rows())
+        Assert.Equal("Invalid From Date", page.Text("DivIPDiagLogMsg"))
         Assert.Contains("Exception: Invalid From Date", File.ReadAllText(log).Substring(logged))
+
+        page.Press("btnSearch", "70006", "", "01/05/2025", "31/05/2025")
+        Assert.Equal("", page.Text("DivIPDiagLogMsg"))
     End Sub
 
     <Fact>
