@@ -13,9 +13,6 @@ Partial Class EMR_EMRIPDiagnosisLog
 
     Private Sub GetPatientDetails()
         Dim PatCode As String = Request("Pt_No")
-        Dim DocCode As String = Request("DoCode")
-        Dim HoCode As String = Session("HoCode")
-        Dim UserCode As String = Session("UserCode")
         Dim objPatientBLL As New PatientBLL
         Dim dat As New DataTable
         Try
@@ -37,16 +34,12 @@ Partial Class EMR_EMRIPDiagnosisLog
         End Try
     End Sub
     Private Sub GetIPDiagnosisLog()
-        Dim PatCode As String = Request("Pt_No")
         Dim DocCode As String = Request("DoCode")
-        Dim HoCode As String = Session("HoCode")
         Dim IPNo As String = Request("IpNo")
         Dim objDgnBLL As New DiagnosisBLL
         Dim dat As New DataTable
         Dim FromDate As Date
         Dim ToDate As Date
-        Dim strDocCodes As String = ""
-        Dim strUserCode As String = Session("UserName")
         Try
             ' An empty date box leaves the Date at its default of 1 January 0001, and that value
             ' is passed to the list query.
@@ -66,7 +59,6 @@ Partial Class EMR_EMRIPDiagnosisLog
             ' Single quotes in the name are doubled before it is passed on.
             dat = objDgnBLL.IPDiagnosisLogList(txtPatientID.Value, txtPatientName.Value.Replace("'", "''"), IPNo, DocCode, FromDate, ToDate)
             If dat.Rows.Count = 0 Then
-                Dim Sb As New StringBuilder()
                 RptrIPDiagLog.DataSource = ""
                 RptrIPDiagLog.DataBind()
             Else
